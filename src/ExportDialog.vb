@@ -88,13 +88,13 @@ Public Class ExportDialog
         End If
     End Sub
 
-    Private Sub MergeAllRadio_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub MergeAllRadio_CheckedChanged(sender As Object, e As EventArgs) Handles MergeAllRadio.CheckedChanged
         If MergeAllRadio.Checked Then
             CreateSeparateRadio.Checked = False
         End If
     End Sub
 
-    Private Sub CreateSeparateRadio_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub CreateSeparateRadio_CheckedChanged(sender As Object, e As EventArgs) Handles CreateSeparateRadio.CheckedChanged
         If CreateSeparateRadio.Checked Then
             MergeAllRadio.Checked = False
         End If

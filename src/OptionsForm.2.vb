@@ -245,10 +245,10 @@ Partial Public Class OptionsForm
             Dim strExtentionFileType As String = Resources.StringTable.GetString93()
             If EnableCheckBox.Checked = False Then
                 strExtentionFileType = Resources.StringTable.GetString35()
-                If rbGroupFiles.Checked = True Then
+                If WordFilesCheckBox.Checked = True Then
                     strExtentionFileType = Resources.StringTable.GetString93()
                 End If
-                If rbIndividual.Checked = True Then
+                If CheckBox5.Checked = True Then
                     strExtentionFileType = Resources.StringTable.GetString94() + ComboBox1.Text
                 End If
             End If
@@ -648,6 +648,49 @@ Partial Public Class OptionsForm
         ProcessItems()
     End Sub
 
+    ''' <summary>
+    ''' Converts the item that StartProcessing set: opens the workbook at _currentPath, points
+    ''' _currentPath and _fileName at the target, makes the sheets that ExportDialog chose active,
+    ''' saves through SetStage and closes the workbook without saving it.
+    ''' </summary>
+    Private Sub ProcessItems()
+        If _comApplication Is Nothing Then _comApplication = CreateObject("Excel.Application")
+        Dim workbook As Object = Nothing
+        Try
+            workbook = _comApplication.Workbooks.Open(_currentPath)
+        Catch ex As Exception
+            OptionsHost.ErrorForm.ShowDialog()
+            _hadError = True
+            Exit Sub
+        End Try
+
+        _fileCount = cboTimeConversion.SelectedIndex + 12
+        _fileName = Path.GetFileNameWithoutExtension(_currentPath)
+        _currentPath = If(CheckBox3.Checked, TextBox1.Text, Path.GetDirectoryName(_currentPath)).TrimEnd(Path.DirectorySeparatorChar) & Path.DirectorySeparatorChar
+        Dim stage As String = If(_fileCount <= 15, Resources.StringTable.GetString119(), Resources.StringTable.GetString120())
+
+        If AppSettings.rv = 1 And AppSettings.rx = 1 Then
+            Dim bookName As String = _fileName
+            For Each sheet As Object In workbook.Worksheets
+                sheet.Activate()
+                _fileName = bookName & "_" & sheet.Name
+                SetStage(stage)
+            Next
+        Else
+            If AppSettings.ru = 1 Then
+                workbook.Worksheets(1).Activate()
+            ElseIf AppSettings.rv = 1 And AppSettings.rw = 1 Then
+                Dim merged As Object = workbook.Worksheets(1)
+                For i As Integer = 2 To workbook.Worksheets.Count
+                    workbook.Worksheets(i).UsedRange.Copy(merged.Cells(merged.UsedRange.Rows.Count + 1, 1))
+                Next
+                merged.Activate()
+            End If
+            SetStage(stage)
+        End If
+        workbook.Close(False)
+    End Sub
+
 #End Region
 
 #Region "SAVE_AS"
@@ -679,6 +722,10 @@ Partial Public Class OptionsForm
                 End If
         End Select
 
+    End Sub
+
+    Private Sub SetItemStatus(ByVal fileFormat As Integer)
+        ApplySetting(fileFormat, 1)
     End Sub
 
     Private Sub ApplySetting(ByVal fileFormat As Integer, ByVal setting As Integer)

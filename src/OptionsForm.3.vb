@@ -9,6 +9,10 @@ Partial Public Class OptionsForm
     Friend WithEvents FileDialog As OpenFileDialog
     Friend WithEvents FolderDialog As FolderBrowserDialog
     Friend WithEvents ColorPicker As ColorDialog
+    ''' <summary>
+    ''' A Windows Forms Timer raises Tick on the UI thread, so its handler may update controls
+    ''' directly but blocks the form for as long as it runs.
+    ''' </summary>
     Friend WithEvents UpdateTimer As Timer
     Friend WithEvents ContextMenu As ContextMenuStrip
     Friend WithEvents MenuItem1 As ToolStripMenuItem

@@ -49,5 +49,152 @@ Partial Class OptionsForm
     Friend WithEvents HeaderPanel As Panel
     Friend WithEvents PathLabel As Label
     Friend WithEvents BrowseButton As Button
-    Friend WithEvents FileListView As ListView
+    Friend WithEvents lvExcelFiles As ListView
+
+    ''' <summary>
+    ''' The plainest working view: the controls that the code uses and those that carry its handlers.
+    ''' </summary>
+    Private Sub InitializeComponent()
+        Me.FileDialog = New System.Windows.Forms.OpenFileDialog()
+        Me.FolderDialog = New System.Windows.Forms.FolderBrowserDialog()
+        Me.Worker1 = New System.ComponentModel.BackgroundWorker()
+        Me.Worker2 = New System.ComponentModel.BackgroundWorker()
+        Me.Button5 = New System.Windows.Forms.Button()
+        Me.Button2 = New System.Windows.Forms.Button()
+        Me.RefreshButton = New System.Windows.Forms.Button()
+        Me.ExportButton = New System.Windows.Forms.Button()
+        Me.ImportButton = New System.Windows.Forms.Button()
+        Me.ClearFileListButton = New System.Windows.Forms.Button()
+        Me.ResetButton = New System.Windows.Forms.Button()
+        Me.BrowseButton = New System.Windows.Forms.Button()
+        Me.lvExcelFiles = New System.Windows.Forms.ListView()
+        Me.PathLabel = New System.Windows.Forms.Label()
+        Me.CheckBox3 = New System.Windows.Forms.CheckBox()
+        Me.TextBox1 = New System.Windows.Forms.TextBox()
+        Me.Label3 = New System.Windows.Forms.Label()
+        Me.cboTimeConversion = New System.Windows.Forms.ComboBox()
+        Me.Button4 = New System.Windows.Forms.Button()
+        Me.Panel9 = New System.Windows.Forms.Panel()
+        Me.StatusLabel1 = New System.Windows.Forms.Label()
+        Me.Panel3 = New System.Windows.Forms.Panel()
+        Me.Label2 = New System.Windows.Forms.Label()
+        Me.lblStatus = New System.Windows.Forms.Label()
+        Me.Panel18 = New System.Windows.Forms.Panel()
+        Me.TitleLabel = New System.Windows.Forms.Label()
+        Me.EnableCheckBox = New System.Windows.Forms.CheckBox()
+        Me.WordFilesCheckBox = New System.Windows.Forms.CheckBox()
+        Me.CheckBox5 = New System.Windows.Forms.CheckBox()
+        Me.ComboBox1 = New System.Windows.Forms.ComboBox()
+        Me.RadioOption = New System.Windows.Forms.RadioButton()
+        Me.RadioButton1 = New System.Windows.Forms.RadioButton()
+        Me.CheckBox4 = New System.Windows.Forms.CheckBox()
+        Me.ApplyButton = New System.Windows.Forms.Button()
+        Me.CancelButton = New System.Windows.Forms.Button()
+        '
+        'Button5, Button2: minimize the window and release the spreadsheet application
+        '
+        Me.Button5.SetBounds(660, 12, 88, 26)
+        Me.Button5.Text = "Minimize"
+        Me.Button2.SetBounds(548, 12, 106, 26)
+        Me.Button2.Text = "Release app"
+        '
+        'File list buttons
+        '
+        Me.RefreshButton.SetBounds(12, 56, 100, 28)
+        Me.RefreshButton.Text = "Add files"
+        Me.ExportButton.SetBounds(118, 56, 100, 28)
+        Me.ExportButton.Text = "Add folder"
+        Me.ImportButton.SetBounds(224, 56, 100, 28)
+        Me.ImportButton.Text = "Remove"
+        Me.ClearFileListButton.SetBounds(330, 56, 100, 28)
+        Me.ClearFileListButton.Text = "Clear list"
+        Me.ResetButton.SetBounds(436, 56, 100, 28)
+        Me.ResetButton.Text = "Sheets..."
+        Me.BrowseButton.SetBounds(648, 56, 100, 28)
+        Me.BrowseButton.Text = "Output folder"
+        Me.BrowseButton.Enabled = False
+        '
+        'lvExcelFiles, PathLabel: the files, with their paths and status, and their count
+        '
+        Me.lvExcelFiles.SetBounds(12, 92, 736, 300)
+        Me.lvExcelFiles.View = System.Windows.Forms.View.Details
+        Me.lvExcelFiles.FullRowSelect = True
+        Me.lvExcelFiles.Columns.Add("Name", 200)
+        Me.lvExcelFiles.Columns.Add("Path", 380)
+        Me.lvExcelFiles.Columns.Add("Status", 140)
+        Me.PathLabel.SetBounds(12, 398, 300, 18)
+        '
+        'Output folder, format and convert
+        '
+        Me.CheckBox3.SetBounds(12, 424, 100, 22)
+        Me.CheckBox3.Text = "Save into:"
+        Me.TextBox1.SetBounds(118, 424, 400, 22)
+        Me.Label3.SetBounds(524, 428, 224, 18)
+        Me.cboTimeConversion.SetBounds(118, 456, 200, 22)
+        Me.cboTimeConversion.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cboTimeConversion.Items.AddRange(New Object() {"Unicode text", "Text (tab-delimited)", "Mac text", "MS-DOS text", "Unicode CSV", "Mac CSV", "MS-DOS CSV"})
+        Me.Button4.SetBounds(648, 452, 100, 32)
+        Me.Button4.Text = "Convert"
+        Me.Panel9.SetBounds(12, 492, 736, 26)
+        Me.Panel9.Visible = False
+        Me.Panel9.Controls.Add(Me.StatusLabel1)
+        Me.StatusLabel1.SetBounds(0, 4, 736, 18)
+        '
+        'Panel3: shown while files are added
+        '
+        Me.Panel3.SetBounds(230, 180, 300, 70)
+        Me.Panel3.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Panel3.Visible = False
+        Me.Panel3.Controls.Add(Me.Label2)
+        Me.Panel3.Controls.Add(Me.lblStatus)
+        Me.Label2.SetBounds(10, 10, 280, 18)
+        Me.lblStatus.SetBounds(10, 38, 280, 18)
+        '
+        'Panel18: how a folder is scanned
+        '
+        Me.Panel18.SetBounds(180, 100, 400, 300)
+        Me.Panel18.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Panel18.Visible = False
+        Me.Panel18.Controls.AddRange(New Control() {Me.TitleLabel, Me.EnableCheckBox, Me.WordFilesCheckBox, Me.CheckBox5, Me.ComboBox1, Me.RadioOption, Me.RadioButton1, Me.CheckBox4, Me.ApplyButton, Me.CancelButton})
+        Me.TitleLabel.SetBounds(10, 10, 380, 20)
+        Me.EnableCheckBox.SetBounds(10, 40, 300, 22)
+        Me.EnableCheckBox.Text = "All files"
+        Me.WordFilesCheckBox.SetBounds(10, 66, 300, 22)
+        Me.WordFilesCheckBox.Text = "Spreadsheet files"
+        Me.WordFilesCheckBox.Checked = True
+        Me.CheckBox5.SetBounds(10, 92, 130, 22)
+        Me.CheckBox5.Text = "Only the type:"
+        Me.ComboBox1.SetBounds(150, 92, 120, 22)
+        Me.RadioOption.SetBounds(10, 130, 300, 22)
+        Me.RadioOption.Text = "With subfolders"
+        Me.RadioOption.Checked = True
+        Me.RadioButton1.SetBounds(10, 156, 300, 22)
+        Me.RadioButton1.Text = "This folder only"
+        Me.CheckBox4.SetBounds(10, 192, 300, 22)
+        Me.CheckBox4.Text = "Next time, scan without asking"
+        Me.ApplyButton.SetBounds(196, 256, 90, 30)
+        Me.ApplyButton.Text = "Scan"
+        Me.CancelButton.SetBounds(296, 256, 90, 30)
+        Me.CancelButton.Text = "Cancel"
+        '
+        'OptionsForm
+        '
+        Me.ClientSize = New System.Drawing.Size(760, 530)
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.Text = "Spreadsheet converter"
+        Me.Controls.AddRange(New Control() {Me.Panel3, Me.Panel18, Me.Button5, Me.Button2, Me.RefreshButton, Me.ExportButton, Me.ImportButton, Me.ClearFileListButton, Me.ResetButton, Me.BrowseButton, Me.lvExcelFiles, Me.PathLabel, Me.CheckBox3, Me.TextBox1, Me.Label3, Me.cboTimeConversion, Me.Button4, Me.Panel9})
+        AddHandler Me.RefreshButton.Click, AddressOf AddFilesClick
+        AddHandler Me.ExportButton.Click, AddressOf BrowseFolderClick
+        AddHandler Me.ImportButton.Click, AddressOf RemoveSelectedItems
+        AddHandler Me.ClearFileListButton.Click, AddressOf ClearListClick
+        AddHandler Me.lvExcelFiles.KeyDown, AddressOf OnListKeyDown
+        AddHandler Me.ApplyButton.Click, AddressOf ScanFolderClick
+        AddHandler Me.CancelButton.Click, AddressOf HidePanel
+        AddHandler Me.Worker1.DoWork, AddressOf ScanFilesWork
+        AddHandler Me.Button4.Click, AddressOf StartProcessing
+        AddHandler Me.Worker2.DoWork, AddressOf ReleaseResources
+        AddHandler Me.ResetButton.Click, Sub() Call New ExportDialog().ShowDialog(Me)
+        AddHandler Me.Button5.Click, AddressOf MinimizeForm
+        AddHandler Me.Button2.Click, AddressOf MinimizeClick
+    End Sub
 End Class

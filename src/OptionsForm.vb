@@ -59,11 +59,6 @@ Partial Public Class OptionsForm
     Friend WithEvents _openFileDialog As System.Windows.Forms.OpenFileDialog
     Friend WithEvents _folderBrowserDialog As System.Windows.Forms.FolderBrowserDialog
     Friend WithEvents _colorDialog As System.Windows.Forms.ColorDialog
-    ''' <summary>
-    ''' A Windows Forms Timer raises Tick on the UI thread, so its handler may update controls
-    ''' directly but blocks the form for as long as it runs.
-    ''' </summary>
-    Friend WithEvents _updateTimer As System.Windows.Forms.Timer
     Friend WithEvents _replaceContextMenu As System.Windows.Forms.ContextMenuStrip
     Friend WithEvents _replaceContextMenuPM As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents _replaceContextMenuTC As System.Windows.Forms.ToolStripMenuItem
@@ -76,8 +71,6 @@ Partial Public Class OptionsForm
     Friend WithEvents _findMenuMLB As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents _findMenuAC As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents _progressBarLabel As System.Windows.Forms.Label
-    Friend WithEvents _panel2 As System.Windows.Forms.Panel
-    Friend WithEvents _panel1 As System.Windows.Forms.Panel
     Friend WithEvents _statusProgressLabel As System.Windows.Forms.Label
     Friend WithEvents _stopButton As System.Windows.Forms.Button
     Friend WithEvents _processingPanel As System.Windows.Forms.Panel
@@ -85,9 +78,8 @@ Partial Public Class OptionsForm
     Friend WithEvents _panel69 As System.Windows.Forms.Panel
     Friend WithEvents _panel70 As System.Windows.Forms.Panel
     Friend WithEvents _panel71 As System.Windows.Forms.Panel
-    Friend WithEvents _processStatusLabel As System.Windows.Forms.Label
+    Friend WithEvents lblStatus As System.Windows.Forms.Label
     Friend WithEvents _panel73 As System.Windows.Forms.Panel
-    Friend WithEvents _panel3 As System.Windows.Forms.Panel
     Friend WithEvents _label11 As System.Windows.Forms.Label
     ''' <summary>
     ''' DoWork handlers of these workers run on a thread-pool thread. The controls in this class
@@ -102,12 +94,8 @@ Partial Public Class OptionsForm
     Friend WithEvents _panel65 As System.Windows.Forms.Panel
     Friend WithEvents _panel64 As System.Windows.Forms.Panel
     Friend WithEvents _panel63 As System.Windows.Forms.Panel
-    Friend WithEvents _panel13 As System.Windows.Forms.Panel
-    Friend WithEvents _label4 As System.Windows.Forms.Label
-    Friend WithEvents _panel8 As System.Windows.Forms.Panel
     Friend WithEvents _overWriteCheckBox As System.Windows.Forms.CheckBox
     Friend WithEvents _sameFolderCheckBox As System.Windows.Forms.CheckBox
-    Friend WithEvents _cancelButton As System.Windows.Forms.Button
     Friend WithEvents _targetFolderButton As System.Windows.Forms.Button
     Friend WithEvents _processButton As System.Windows.Forms.Button
     Friend WithEvents _targetFolderTextBox As System.Windows.Forms.TextBox
@@ -122,53 +110,32 @@ Partial Public Class OptionsForm
     Friend WithEvents _allDirectoriesRadio As System.Windows.Forms.RadioButton
     Friend WithEvents _panel82 As System.Windows.Forms.Panel
     Friend WithEvents _selectedDirLabel As System.Windows.Forms.Label
-    Friend WithEvents _label64 As System.Windows.Forms.Label
     Friend WithEvents _allFilesSerCheckBox As System.Windows.Forms.CheckBox
-    Friend WithEvents _wordFilesCheckBox As System.Windows.Forms.CheckBox
-    Friend WithEvents _panel10 As System.Windows.Forms.Panel
-    Friend WithEvents _panel14 As System.Windows.Forms.Panel
-    Friend WithEvents _panel27 As System.Windows.Forms.Panel
-    Friend WithEvents _panel79 As System.Windows.Forms.Panel
-    Friend WithEvents _panel80 As System.Windows.Forms.Panel
     Friend WithEvents _panel81 As System.Windows.Forms.Panel
     Friend WithEvents _cancelSerButton As System.Windows.Forms.Button
     Friend WithEvents _loadFilesButton As System.Windows.Forms.Button
     Friend WithEvents _panel83 As System.Windows.Forms.Panel
     Friend WithEvents _label63 As System.Windows.Forms.Label
-    Friend WithEvents _panel6 As System.Windows.Forms.Panel
-    Friend WithEvents _panel9 As System.Windows.Forms.Panel
-    Friend WithEvents _label18 As System.Windows.Forms.Label
     Friend WithEvents _suffixTextBox As System.Windows.Forms.TextBox
-    Friend WithEvents _suffixLabel As System.Windows.Forms.Label
-    Friend WithEvents _panel4 As System.Windows.Forms.Panel
     Friend WithEvents _mainTableLayout As System.Windows.Forms.TableLayoutPanel
     Friend WithEvents _folderOptionButton As System.Windows.Forms.Button
     Friend WithEvents _menuMain As System.Windows.Forms.MenuStrip
-    Friend WithEvents _fileMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents _addFilesMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents _addFolderMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents _separator2 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents _exitMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents _toolsMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents _startFindReplaceMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents _toolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents _toolStripMenuItem3 As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents _activateMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents _separator9 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents _toolStripMenuItem4 As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents _tableLayoutPanel2 As System.Windows.Forms.TableLayoutPanel
     Friend WithEvents _filesPanel1 As System.Windows.Forms.Panel
-    Friend WithEvents _label3 As System.Windows.Forms.Label
     Friend WithEvents _tableLayoutPanel3 As System.Windows.Forms.TableLayoutPanel
     Friend WithEvents _settingsButton As System.Windows.Forms.Button
     Friend WithEvents _addFilesButton As System.Windows.Forms.Button
     Friend WithEvents _addFolderButton As System.Windows.Forms.Button
     Friend WithEvents _removeSelectedButton As System.Windows.Forms.Button
-    Friend WithEvents _clearFileListButton As System.Windows.Forms.Button
     Friend WithEvents _panel31 As System.Windows.Forms.Panel
     Friend WithEvents _filesLabel As System.Windows.Forms.Label
     Friend WithEvents _openTargetButton As System.Windows.Forms.Button
-    Friend WithEvents _fileListView As System.Windows.Forms.ListView
     Friend WithEvents _columnHeader4 As System.Windows.Forms.ColumnHeader
     Friend WithEvents _columnHeader6 As System.Windows.Forms.ColumnHeader
     Friend WithEvents _columnHeader7 As System.Windows.Forms.ColumnHeader
@@ -176,8 +143,7 @@ Partial Public Class OptionsForm
     Friend WithEvents _statusLabel As System.Windows.Forms.ToolStripStatusLabel
     Friend WithEvents _countLabel As System.Windows.Forms.ToolStripStatusLabel
     Friend WithEvents _statusLabel2 As System.Windows.Forms.ToolStripStatusLabel
-    Friend WithEvents _filterPanel As System.Windows.Forms.Panel
-    Friend WithEvents _comboBox1 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboTimeConversion As System.Windows.Forms.ComboBox
     Friend WithEvents _label1 As System.Windows.Forms.Label
     Friend WithEvents _otpPanel As System.Windows.Forms.Panel
     Friend WithEvents _label6 As System.Windows.Forms.Label

@@ -1,0 +1,7 @@
+''' <summary>
+''' Holds the program's one error dialog, which ApplySetting and ProcessItems show when a file
+''' can't be converted.
+''' </summary>
+Public Module OptionsHost
+    Public ReadOnly ErrorForm As New ErrorForm()
+End Module

@@ -1,0 +1,2 @@
+Public Class SearchSettings
+End Class

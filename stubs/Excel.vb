@@ -1,0 +1,74 @@
+' Stand-in for the spreadsheet application, which can't be had here. CreateObject finds it by its
+' ProgId. It has only the members that ProcessItems calls, and it opens and saves no file: a
+' workbook that exists on disk opens as one empty sheet.
+Imports System.Runtime.InteropServices
+
+Namespace Excel
+
+    <ProgId("Excel.Application")>
+    Public Class Application
+        Public ReadOnly Property Workbooks As New Workbooks()
+    End Class
+
+    Public Class Workbooks
+        Public Function Open(ByVal fileName As String) As Workbook
+            If Not IO.File.Exists(fileName) Then Throw New IO.FileNotFoundException(fileName)
+            Return New Workbook()
+        End Function
+    End Class
+
+    Public Class Workbook
+        Public ReadOnly Property Worksheets As New Sheets()
+
+        Public Sub Close(ByVal saveChanges As Boolean)
+        End Sub
+    End Class
+
+    Public Class Sheets
+        Implements IEnumerable
+
+        Private ReadOnly _sheets As New List(Of Worksheet) From {New Worksheet With {.Name = "Sheet1"}}
+
+        Default Public ReadOnly Property Item(ByVal index As Integer) As Worksheet
+            Get
+                Return _sheets(index - 1)
+            End Get
+        End Property
+
+        Public ReadOnly Property Count As Integer
+            Get
+                Return _sheets.Count
+            End Get
+        End Property
+
+        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
+            Return _sheets.GetEnumerator()
+        End Function
+    End Class
+
+    Public Class Worksheet
+        Public Property Name As String
+        Public ReadOnly Property UsedRange As New Range()
+
+        Public Sub Activate()
+        End Sub
+
+        Public Function Cells(ByVal row As Integer, ByVal column As Integer) As Range
+            Return New Range()
+        End Function
+    End Class
+
+    Public Class Range
+        Public ReadOnly Property Count As Integer = 1
+
+        Public ReadOnly Property Rows As Range
+            Get
+                Return Me
+            End Get
+        End Property
+
+        Public Sub Copy(ByVal destination As Range)
+        End Sub
+    End Class
+
+End Namespace

@@ -1,6 +1,6 @@
 ' Stand-in for the spreadsheet application, which can't be had here. CreateObject finds it by its
-' ProgId. It has only the members that ProcessItems calls, and it opens and saves no file: a
-' workbook that exists on disk opens as one empty sheet.
+' ProgId. It opens and saves no file: a workbook that exists on disk opens as one empty sheet, so
+' it has only the members that ProcessItems calls on such a workbook (merging needs a second sheet).
 Imports System.Runtime.InteropServices
 
 Namespace Excel
@@ -48,26 +48,8 @@ Namespace Excel
 
     Public Class Worksheet
         Public Property Name As String
-        Public ReadOnly Property UsedRange As New Range()
 
         Public Sub Activate()
-        End Sub
-
-        Public Function Cells(ByVal row As Integer, ByVal column As Integer) As Range
-            Return New Range()
-        End Function
-    End Class
-
-    Public Class Range
-        Public ReadOnly Property Count As Integer = 1
-
-        Public ReadOnly Property Rows As Range
-            Get
-                Return Me
-            End Get
-        End Property
-
-        Public Sub Copy(ByVal destination As Range)
         End Sub
     End Class
 

@@ -19,7 +19,7 @@ Partial Public Class OptionsForm
     ''' ScanFolder and StartProcessing leave their loops once it is True. Each of those entry points
     ''' resets it to False first.
     ''' </summary>
-    Public OverwriteExisting As Boolean = False
+    Public StopRequested As Boolean = False
     Public OptionA As Boolean = False
     Public OptionB As Boolean = False
     Public IncludeWordFiles As Boolean = False
@@ -86,7 +86,7 @@ Partial Public Class OptionsForm
     ''' </summary>
     Private Sub ProcessSelectedFiles()
         On Error Resume Next
-        OverwriteExisting = False
+        StopRequested = False
 
         Dim i As Integer
         Dim count As Integer = _fileList.Length - 1
@@ -95,7 +95,7 @@ Partial Public Class OptionsForm
         If AppSettings.NoOfFiles = False Then
             If lvExcelFiles.Items.Count >= 5 Then
                 MsgBox(Resources.StringTable.GetString74(), MsgBoxStyle.OkOnly, Nothing)
-                OverwriteExisting = True
+                StopRequested = True
                 Exit Sub
             End If
         End If
@@ -121,7 +121,7 @@ Partial Public Class OptionsForm
 
             SetItemText(lblStatus, lblStatus, Resources.StringTable.GetString76() & Index & Resources.StringTable.GetString77() & Resources.StringTable.GetString78())
 
-            If OverwriteExisting = True Then
+            If StopRequested = True Then
                 Exit Sub
             End If
 
@@ -231,7 +231,7 @@ Partial Public Class OptionsForm
 
         Application.DoEvents()
 
-        OverwriteExisting = False
+        StopRequested = False
 
         ' Both exits below call EndUpdate, at 302 and at 309, to balance this call.
         lvExcelFiles.BeginUpdate()
@@ -294,7 +294,7 @@ Partial Public Class OptionsForm
                         index = index + 1
                     End Try
 
-                    If OverwriteExisting = True Then
+                    If StopRequested = True Then
                         Exit Do
                     End If
 
@@ -312,7 +312,7 @@ Partial Public Class OptionsForm
 
                     End Try
 
-                    If OverwriteExisting = True Then
+                    If StopRequested = True Then
                         Exit Do
                     End If
 
@@ -519,7 +519,7 @@ Partial Public Class OptionsForm
         lvExcelFiles.HideSelection = False
         StatusLabel1.Visible = False
         'Set User Stop to false 
-        OverwriteExisting = False
+        StopRequested = False
 
         If CheckBox3.Checked = True Then
             Label3.Text = Resources.StringTable.GetString105()
@@ -599,7 +599,7 @@ Partial Public Class OptionsForm
 
             ' The flag is checked only after an item finishes, so the current file always
             ' completes before the loop stops.
-            If OverwriteExisting = True Then
+            If StopRequested = True Then
                 Exit For
             End If
 

@@ -72,7 +72,7 @@ Partial Class OptionsForm
         Me.CheckBox3 = New System.Windows.Forms.CheckBox()
         Me.TextBox1 = New System.Windows.Forms.TextBox()
         Me.Label3 = New System.Windows.Forms.Label()
-        Me.cboTimeConversion = New System.Windows.Forms.ComboBox()
+        Me.cboOutputFormat = New System.Windows.Forms.ComboBox()
         Me.Button4 = New System.Windows.Forms.Button()
         Me.Panel9 = New System.Windows.Forms.Panel()
         Me.StatusLabel1 = New System.Windows.Forms.Label()
@@ -130,9 +130,9 @@ Partial Class OptionsForm
         Me.CheckBox3.Text = "Save into:"
         Me.TextBox1.SetBounds(118, 424, 400, 22)
         Me.Label3.SetBounds(524, 428, 224, 18)
-        Me.cboTimeConversion.SetBounds(118, 456, 200, 22)
-        Me.cboTimeConversion.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.cboTimeConversion.Items.AddRange(New Object() {"Unicode text", "Text (tab-delimited)", "Mac text", "MS-DOS text", "Unicode CSV", "Mac CSV", "MS-DOS CSV"})
+        Me.cboOutputFormat.SetBounds(118, 456, 200, 22)
+        Me.cboOutputFormat.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cboOutputFormat.Items.AddRange(New Object() {"Unicode text", "Text (tab-delimited)", "Mac text", "MS-DOS text", "Unicode CSV", "Mac CSV", "MS-DOS CSV"})
         Me.Button4.SetBounds(648, 452, 100, 32)
         Me.Button4.Text = "Convert"
         Me.Panel9.SetBounds(12, 492, 736, 26)
@@ -182,7 +182,7 @@ Partial Class OptionsForm
         Me.ClientSize = New System.Drawing.Size(760, 530)
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "Spreadsheet converter"
-        Me.Controls.AddRange(New Control() {Me.Panel3, Me.Panel18, Me.Button5, Me.Button2, Me.RefreshButton, Me.ExportButton, Me.ImportButton, Me.ClearFileListButton, Me.ResetButton, Me.BrowseButton, Me.lvExcelFiles, Me.PathLabel, Me.CheckBox3, Me.TextBox1, Me.Label3, Me.cboTimeConversion, Me.Button4, Me.Panel9})
+        Me.Controls.AddRange(New Control() {Me.Panel3, Me.Panel18, Me.Button5, Me.Button2, Me.RefreshButton, Me.ExportButton, Me.ImportButton, Me.ClearFileListButton, Me.ResetButton, Me.BrowseButton, Me.lvExcelFiles, Me.PathLabel, Me.CheckBox3, Me.TextBox1, Me.Label3, Me.cboOutputFormat, Me.Button4, Me.Panel9})
         AddHandler Me.RefreshButton.Click, AddressOf AddFilesClick
         AddHandler Me.ExportButton.Click, AddressOf BrowseFolderClick
         AddHandler Me.ImportButton.Click, AddressOf RemoveSelectedItems
@@ -192,7 +192,7 @@ Partial Class OptionsForm
         AddHandler Me.CancelButton.Click, AddressOf HidePanel
         AddHandler Me.Worker1.DoWork, AddressOf ScanFilesWork
         AddHandler Me.Button4.Click, AddressOf StartProcessing
-        AddHandler Me.Worker2.DoWork, AddressOf ReleaseResources
+        AddHandler Me.Worker2.DoWork, AddressOf ConvertWork
         AddHandler Me.ResetButton.Click, Sub() Call New ExportDialog().ShowDialog(Me)
         AddHandler Me.Button5.Click, AddressOf MinimizeForm
         AddHandler Me.Button2.Click, AddressOf MinimizeClick

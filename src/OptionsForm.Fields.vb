@@ -5,7 +5,7 @@ Imports System.ComponentModel
 Partial Public Class OptionsForm
     Inherits System.Windows.Forms.Form
 
-    Private _fileCount, _matchCount As Integer
+    Private _formatChoice, _matchCount As Integer
     ''' <summary>
     ''' String fields start as Nothing, so calling .Length or .Trim on one before it is assigned
     ''' throws.
@@ -27,7 +27,7 @@ Partial Public Class OptionsForm
     ''' All counters start at 0; any ratio taken over _totalCount needs a zero check first, since \
     ''' throws on a zero divisor and / yields NaN or Infinity.
     ''' </summary>
-    Private _processedCount, _totalCount, _errorCount, _processedCount2, _attemptCount As Integer
+    Private _processedCount, _totalCount, _errorCount, _fileNumber, _attemptCount As Integer
     Private _nameSuffix As String
     ''' <summary>
     ''' Unassigned Date fields hold Date.MinValue, so an elapsed time computed before both are set
@@ -143,7 +143,7 @@ Partial Public Class OptionsForm
     Friend WithEvents _statusLabel As System.Windows.Forms.ToolStripStatusLabel
     Friend WithEvents _countLabel As System.Windows.Forms.ToolStripStatusLabel
     Friend WithEvents _statusLabel2 As System.Windows.Forms.ToolStripStatusLabel
-    Friend WithEvents cboTimeConversion As System.Windows.Forms.ComboBox
+    Friend WithEvents cboOutputFormat As System.Windows.Forms.ComboBox
     Friend WithEvents _label1 As System.Windows.Forms.Label
     Friend WithEvents _otpPanel As System.Windows.Forms.Panel
     Friend WithEvents _label6 As System.Windows.Forms.Label

@@ -436,7 +436,7 @@ Partial Public Class OptionsForm
 
     Private Sub OnFormLoad(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        cboTimeConversion.SelectedIndex = 0
+        cboOutputFormat.SelectedIndex = 0
 
         'Load Output Path as Desktop
         TextBox1.Text = System.Environment.GetFolderPath(System.Environment.SpecialFolder.Desktop)
@@ -529,7 +529,7 @@ Partial Public Class OptionsForm
         End If
 
         ' This starts at 1 because Label2 shows the 1-based position before the increment at 520.
-        _processedCount2 = 1
+        _fileNumber = 1
         _attemptCount = 0
 
         ' Files are converted one at a time. RunWorkerAsync throws if Worker2 is still busy, so
@@ -550,7 +550,7 @@ Partial Public Class OptionsForm
             'items that are written on the line that is currently being worked on.
             item.SubItems(2).Text = Resources.StringTable.GetString106()
             lblStatus.Text = Resources.StringTable.GetString71() & item.Text & Resources.StringTable.GetString107() & (item.Index + 1) & Resources.StringTable.GetString108() & lvExcelFiles.Items.Count
-            Label2.Text = Resources.StringTable.GetString71() & _processedCount2 & Resources.StringTable.GetString109() & lvExcelFiles.Items.Count
+            Label2.Text = Resources.StringTable.GetString71() & _fileNumber & Resources.StringTable.GetString109() & lvExcelFiles.Items.Count
             _startTime = Now
             Application.DoEvents()
 
@@ -561,7 +561,7 @@ Partial Public Class OptionsForm
                 Application.DoEvents()
             End While
 
-            _processedCount2 = _processedCount2 + 1
+            _fileNumber = _fileNumber + 1
 
             If _hadError = False Then
 
@@ -576,7 +576,7 @@ Partial Public Class OptionsForm
                 item.ForeColor = Color.RoyalBlue
             Else
                 item.ForeColor = Color.DarkRed
-                ' ApplySetting sets _hadError on failure. It is cleared here so the next item
+                ' SaveWorkbook sets _hadError on failure. It is cleared here so the next item
                 ' starts without it.
                 _hadError = False
             End If
@@ -644,8 +644,8 @@ Partial Public Class OptionsForm
 
     End Sub
 
-    Private Sub ReleaseResources()
-        ProcessItems()
+    Private Sub ConvertWork()
+        ConvertCurrentItem()
     End Sub
 
     ''' <summary>
@@ -653,7 +653,7 @@ Partial Public Class OptionsForm
     ''' _currentPath and _fileName at the target, makes the sheets that ExportDialog chose active,
     ''' saves through SetStage and closes the workbook without saving it.
     ''' </summary>
-    Private Sub ProcessItems()
+    Private Sub ConvertCurrentItem()
         If _comApplication Is Nothing Then _comApplication = CreateObject("Excel.Application")
         Dim workbook As Object = Nothing
         Try
@@ -664,10 +664,10 @@ Partial Public Class OptionsForm
             Exit Sub
         End Try
 
-        _fileCount = cboTimeConversion.SelectedIndex + 12
+        _formatChoice = cboOutputFormat.SelectedIndex + 12
         _fileName = Path.GetFileNameWithoutExtension(_currentPath)
         _currentPath = If(CheckBox3.Checked, TextBox1.Text, Path.GetDirectoryName(_currentPath)).TrimEnd(Path.DirectorySeparatorChar) & Path.DirectorySeparatorChar
-        Dim stage As String = If(_fileCount <= 15, Resources.StringTable.GetString119(), Resources.StringTable.GetString120())
+        Dim stage As String = If(_formatChoice <= 15, Resources.StringTable.GetString119(), Resources.StringTable.GetString120())
 
         If AppSettings.rv = 1 And AppSettings.rx = 1 Then
             Dim bookName As String = _fileName
@@ -696,39 +696,39 @@ Partial Public Class OptionsForm
 #Region "SAVE_AS"
 
     ''' <summary>
-    ''' A _fileCount outside 12 to 18, or a stage matching neither case, leaves the item status
+    ''' A _formatChoice outside 12 to 18, or a stage matching neither case, leaves the item status
     ''' unchanged.
     ''' </summary>
     Private Sub SetStage(ByVal stage As String)
 
         Select Case stage
             Case Resources.StringTable.GetString119()
-                If _fileCount = 12 Then
-                    SetItemStatus(42)
-                ElseIf _fileCount = 13 Then
-                    SetItemStatus(-4158)
-                ElseIf _fileCount = 14 Then
-                    SetItemStatus(19)
-                ElseIf _fileCount = 15 Then
-                    SetItemStatus(21)
+                If _formatChoice = 12 Then
+                    SaveAs(42)
+                ElseIf _formatChoice = 13 Then
+                    SaveAs(-4158)
+                ElseIf _formatChoice = 14 Then
+                    SaveAs(19)
+                ElseIf _formatChoice = 15 Then
+                    SaveAs(21)
                 End If
             Case Resources.StringTable.GetString120()
-                If _fileCount = 16 Then
-                    SetItemStatus(42)
-                ElseIf _fileCount = 17 Then
-                    SetItemStatus(22)
-                ElseIf _fileCount = 18 Then
-                    SetItemStatus(24)
+                If _formatChoice = 16 Then
+                    SaveAs(42)
+                ElseIf _formatChoice = 17 Then
+                    SaveAs(22)
+                ElseIf _formatChoice = 18 Then
+                    SaveAs(24)
                 End If
         End Select
 
     End Sub
 
-    Private Sub SetItemStatus(ByVal fileFormat As Integer)
-        ApplySetting(fileFormat, 1)
+    Private Sub SaveAs(ByVal fileFormat As Integer)
+        SaveWorkbook(fileFormat, 1)
     End Sub
 
-    Private Sub ApplySetting(ByVal fileFormat As Integer, ByVal setting As Integer)
+    Private Sub SaveWorkbook(ByVal fileFormat As Integer, ByVal setting As Integer)
 
         Try
             Dim workbook As Object = CallByName(_comApplication, Resources.StringTable.GetString121(), CallType.Get)

@@ -1,6 +1,6 @@
 ''' <summary>
-''' Holds the program's one error dialog, which ApplySetting and ProcessItems show when a file
-''' can't be converted.
+''' Holds the program's one error dialog, which SaveWorkbook and ConvertCurrentItem show when a
+''' file can't be converted.
 ''' </summary>
 Public Module OptionsHost
     Public ReadOnly ErrorForm As New ErrorForm()

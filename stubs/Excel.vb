@@ -1,6 +1,7 @@
 ' Stand-in for the spreadsheet application, which can't be had here. CreateObject finds it by its
 ' ProgId. It opens and saves no file: a workbook that exists on disk opens as one empty sheet, so
-' it has only the members that ProcessItems calls on such a workbook (merging needs a second sheet).
+' it has only the members that ConvertCurrentItem calls on such a workbook (merging needs a
+' second sheet).
 Imports System.Runtime.InteropServices
 
 Namespace Excel

@@ -56,7 +56,7 @@ Partial Public Class OptionsForm
     Friend WithEvents Panel17 As Panel
     Friend WithEvents CheckBox1 As CheckBox
     Friend WithEvents CheckBox2 As CheckBox
-    Friend WithEvents Button2 As Button
+    Friend WithEvents ReleaseButton As Button
     Friend WithEvents Button3 As Button
     Friend WithEvents Button4 As Button
     Friend WithEvents TextBox1 As TextBox
@@ -70,7 +70,7 @@ Partial Public Class OptionsForm
     ''' box.
     ''' </summary>
     Private WithEvents CheckBox5 As CheckBox
-    Friend WithEvents Button5 As Button
+    Friend WithEvents MinimizeButton As Button
     Friend WithEvents RadioButton1 As RadioButton
 
 End Class

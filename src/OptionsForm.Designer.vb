@@ -59,8 +59,8 @@ Partial Class OptionsForm
         Me.FolderDialog = New System.Windows.Forms.FolderBrowserDialog()
         Me.Worker1 = New System.ComponentModel.BackgroundWorker()
         Me.Worker2 = New System.ComponentModel.BackgroundWorker()
-        Me.Button5 = New System.Windows.Forms.Button()
-        Me.Button2 = New System.Windows.Forms.Button()
+        Me.MinimizeButton = New System.Windows.Forms.Button()
+        Me.ReleaseButton = New System.Windows.Forms.Button()
         Me.RefreshButton = New System.Windows.Forms.Button()
         Me.ExportButton = New System.Windows.Forms.Button()
         Me.ImportButton = New System.Windows.Forms.Button()
@@ -91,12 +91,12 @@ Partial Class OptionsForm
         Me.ApplyButton = New System.Windows.Forms.Button()
         Me.CancelButton = New System.Windows.Forms.Button()
         '
-        'Button5, Button2: minimize the window and release the spreadsheet application
+        'Window buttons
         '
-        Me.Button5.SetBounds(660, 12, 88, 26)
-        Me.Button5.Text = "Minimize"
-        Me.Button2.SetBounds(548, 12, 106, 26)
-        Me.Button2.Text = "Release app"
+        Me.MinimizeButton.SetBounds(660, 12, 88, 26)
+        Me.MinimizeButton.Text = "Minimize"
+        Me.ReleaseButton.SetBounds(548, 12, 106, 26)
+        Me.ReleaseButton.Text = "Release app"
         '
         'File list buttons
         '
@@ -182,7 +182,7 @@ Partial Class OptionsForm
         Me.ClientSize = New System.Drawing.Size(760, 530)
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "Spreadsheet converter"
-        Me.Controls.AddRange(New Control() {Me.Panel3, Me.Panel18, Me.Button5, Me.Button2, Me.RefreshButton, Me.ExportButton, Me.ImportButton, Me.ClearFileListButton, Me.ResetButton, Me.BrowseButton, Me.lvExcelFiles, Me.PathLabel, Me.CheckBox3, Me.TextBox1, Me.Label3, Me.cboOutputFormat, Me.Button4, Me.Panel9})
+        Me.Controls.AddRange(New Control() {Me.Panel3, Me.Panel18, Me.MinimizeButton, Me.ReleaseButton, Me.RefreshButton, Me.ExportButton, Me.ImportButton, Me.ClearFileListButton, Me.ResetButton, Me.BrowseButton, Me.lvExcelFiles, Me.PathLabel, Me.CheckBox3, Me.TextBox1, Me.Label3, Me.cboOutputFormat, Me.Button4, Me.Panel9})
         AddHandler Me.RefreshButton.Click, AddressOf AddFilesClick
         AddHandler Me.ExportButton.Click, AddressOf BrowseFolderClick
         AddHandler Me.ImportButton.Click, AddressOf RemoveSelectedItems
@@ -194,7 +194,7 @@ Partial Class OptionsForm
         AddHandler Me.Button4.Click, AddressOf StartProcessing
         AddHandler Me.Worker2.DoWork, AddressOf ConvertWork
         AddHandler Me.ResetButton.Click, Sub() Call New ExportDialog().ShowDialog(Me)
-        AddHandler Me.Button5.Click, AddressOf MinimizeForm
-        AddHandler Me.Button2.Click, AddressOf MinimizeClick
+        AddHandler Me.MinimizeButton.Click, AddressOf MinimizeForm
+        AddHandler Me.ReleaseButton.Click, AddressOf ReleaseApplicationClick
     End Sub
 End Class

@@ -494,15 +494,15 @@ Partial Public Class OptionsForm
     End Sub
 
     ''' <summary>
-    ''' This does not change WindowState; it only releases the spreadsheet application.
+    ''' Releases the spreadsheet application.
     ''' </summary>
-    Public Sub MinimizeWindow()
+    Public Sub ReleaseApplication()
         On Error Resume Next
         ReleaseComObject()
     End Sub
 
-    Private Sub MinimizeClick(ByVal sender As Object, ByVal e As System.EventArgs)
-        MinimizeWindow()
+    Private Sub ReleaseApplicationClick(ByVal sender As Object, ByVal e As System.EventArgs)
+        ReleaseApplication()
     End Sub
 
 #End Region

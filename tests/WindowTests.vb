@@ -25,7 +25,7 @@ Public Class WindowTests
     Public Sub TheMinimizeButtonMinimizesTheWindow()
         ' Unshown, since without a window manager X keeps a shown window's state as it is.
         Using form As New OptionsForm()
-            GetType(Button).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(form.Button5, {EventArgs.Empty})
+            GetType(Button).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(form.MinimizeButton, {EventArgs.Empty})
             Assert.Equal(FormWindowState.Minimized, form.WindowState)
         End Using
     End Sub

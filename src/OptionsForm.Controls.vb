@@ -71,6 +71,6 @@ Partial Public Class OptionsForm
     ''' </summary>
     Private WithEvents CheckBox5 As CheckBox
     Friend WithEvents MinimizeButton As Button
-    Friend WithEvents RadioButton1 As RadioButton
+    Friend WithEvents ThisFolderRadio As RadioButton
 
 End Class

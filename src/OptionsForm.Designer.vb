@@ -1,8 +1,8 @@
 Partial Class OptionsForm
     Inherits System.Windows.Forms.Form
-    Friend WithEvents RadioOption As RadioButton
+    Friend WithEvents SubfoldersRadio As RadioButton
     Friend WithEvents LeftPanel As Panel
-    Friend WithEvents TitleLabel As Label
+    Friend WithEvents FolderPathLabel As Label
     Friend WithEvents Label64 As Label
     Private WithEvents EnableCheckBox As CheckBox
     Private WithEvents WordFilesCheckBox As CheckBox
@@ -12,8 +12,8 @@ Partial Class OptionsForm
     Friend WithEvents Panel79 As Panel
     Friend WithEvents Panel80 As Panel
     Friend WithEvents DetailsPanel As Panel
-    Friend WithEvents ApplyButton As Button
-    Friend Shadows WithEvents CancelButton As Button
+    Friend WithEvents ScanButton As Button
+    Friend WithEvents CancelScanButton As Button
     Friend WithEvents SummaryPanel As Panel
     Friend WithEvents HintLabel As Label
     Friend WithEvents FilterPanel As Panel
@@ -41,13 +41,13 @@ Partial Class OptionsForm
     Friend WithEvents BannerPanel As Panel
     Friend WithEvents Label3 As Label
     Friend WithEvents FooterLayoutPanel As TableLayoutPanel
-    Friend WithEvents ResetButton As Button
-    Friend WithEvents RefreshButton As Button
-    Friend WithEvents ExportButton As Button
-    Friend WithEvents ImportButton As Button
+    Friend WithEvents SheetsButton As Button
+    Friend WithEvents AddFilesButton As Button
+    Friend WithEvents AddFolderButton As Button
+    Friend WithEvents RemoveButton As Button
     Friend WithEvents ClearFileListButton As Button
     Friend WithEvents HeaderPanel As Panel
-    Friend WithEvents PathLabel As Label
+    Friend WithEvents FileCountLabel As Label
     Friend WithEvents BrowseButton As Button
     Friend WithEvents lvExcelFiles As ListView
 
@@ -61,14 +61,14 @@ Partial Class OptionsForm
         Me.Worker2 = New System.ComponentModel.BackgroundWorker()
         Me.MinimizeButton = New System.Windows.Forms.Button()
         Me.ReleaseButton = New System.Windows.Forms.Button()
-        Me.RefreshButton = New System.Windows.Forms.Button()
-        Me.ExportButton = New System.Windows.Forms.Button()
-        Me.ImportButton = New System.Windows.Forms.Button()
+        Me.AddFilesButton = New System.Windows.Forms.Button()
+        Me.AddFolderButton = New System.Windows.Forms.Button()
+        Me.RemoveButton = New System.Windows.Forms.Button()
         Me.ClearFileListButton = New System.Windows.Forms.Button()
-        Me.ResetButton = New System.Windows.Forms.Button()
+        Me.SheetsButton = New System.Windows.Forms.Button()
         Me.BrowseButton = New System.Windows.Forms.Button()
         Me.lvExcelFiles = New System.Windows.Forms.ListView()
-        Me.PathLabel = New System.Windows.Forms.Label()
+        Me.FileCountLabel = New System.Windows.Forms.Label()
         Me.CheckBox3 = New System.Windows.Forms.CheckBox()
         Me.TextBox1 = New System.Windows.Forms.TextBox()
         Me.Label3 = New System.Windows.Forms.Label()
@@ -80,16 +80,16 @@ Partial Class OptionsForm
         Me.Label2 = New System.Windows.Forms.Label()
         Me.lblStatus = New System.Windows.Forms.Label()
         Me.Panel18 = New System.Windows.Forms.Panel()
-        Me.TitleLabel = New System.Windows.Forms.Label()
+        Me.FolderPathLabel = New System.Windows.Forms.Label()
         Me.EnableCheckBox = New System.Windows.Forms.CheckBox()
         Me.WordFilesCheckBox = New System.Windows.Forms.CheckBox()
         Me.CheckBox5 = New System.Windows.Forms.CheckBox()
         Me.ComboBox1 = New System.Windows.Forms.ComboBox()
-        Me.RadioOption = New System.Windows.Forms.RadioButton()
-        Me.RadioButton1 = New System.Windows.Forms.RadioButton()
+        Me.SubfoldersRadio = New System.Windows.Forms.RadioButton()
+        Me.ThisFolderRadio = New System.Windows.Forms.RadioButton()
         Me.CheckBox4 = New System.Windows.Forms.CheckBox()
-        Me.ApplyButton = New System.Windows.Forms.Button()
-        Me.CancelButton = New System.Windows.Forms.Button()
+        Me.ScanButton = New System.Windows.Forms.Button()
+        Me.CancelScanButton = New System.Windows.Forms.Button()
         '
         'Window buttons
         '
@@ -100,21 +100,21 @@ Partial Class OptionsForm
         '
         'File list buttons
         '
-        Me.RefreshButton.SetBounds(12, 56, 100, 28)
-        Me.RefreshButton.Text = "Add files"
-        Me.ExportButton.SetBounds(118, 56, 100, 28)
-        Me.ExportButton.Text = "Add folder"
-        Me.ImportButton.SetBounds(224, 56, 100, 28)
-        Me.ImportButton.Text = "Remove"
+        Me.AddFilesButton.SetBounds(12, 56, 100, 28)
+        Me.AddFilesButton.Text = "Add files"
+        Me.AddFolderButton.SetBounds(118, 56, 100, 28)
+        Me.AddFolderButton.Text = "Add folder"
+        Me.RemoveButton.SetBounds(224, 56, 100, 28)
+        Me.RemoveButton.Text = "Remove"
         Me.ClearFileListButton.SetBounds(330, 56, 100, 28)
         Me.ClearFileListButton.Text = "Clear list"
-        Me.ResetButton.SetBounds(436, 56, 100, 28)
-        Me.ResetButton.Text = "Sheets..."
+        Me.SheetsButton.SetBounds(436, 56, 100, 28)
+        Me.SheetsButton.Text = "Sheets..."
         Me.BrowseButton.SetBounds(648, 56, 100, 28)
         Me.BrowseButton.Text = "Output folder"
         Me.BrowseButton.Enabled = False
         '
-        'lvExcelFiles, PathLabel: the files, with their paths and status, and their count
+        'lvExcelFiles, FileCountLabel: the files, with their paths and status, and their count
         '
         Me.lvExcelFiles.SetBounds(12, 92, 736, 300)
         Me.lvExcelFiles.View = System.Windows.Forms.View.Details
@@ -122,7 +122,7 @@ Partial Class OptionsForm
         Me.lvExcelFiles.Columns.Add("Name", 200)
         Me.lvExcelFiles.Columns.Add("Path", 380)
         Me.lvExcelFiles.Columns.Add("Status", 140)
-        Me.PathLabel.SetBounds(12, 398, 300, 18)
+        Me.FileCountLabel.SetBounds(12, 398, 300, 18)
         '
         'Output folder, format and convert
         '
@@ -155,8 +155,8 @@ Partial Class OptionsForm
         Me.Panel18.SetBounds(180, 100, 400, 300)
         Me.Panel18.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.Panel18.Visible = False
-        Me.Panel18.Controls.AddRange(New Control() {Me.TitleLabel, Me.EnableCheckBox, Me.WordFilesCheckBox, Me.CheckBox5, Me.ComboBox1, Me.RadioOption, Me.RadioButton1, Me.CheckBox4, Me.ApplyButton, Me.CancelButton})
-        Me.TitleLabel.SetBounds(10, 10, 380, 20)
+        Me.Panel18.Controls.AddRange(New Control() {Me.FolderPathLabel, Me.EnableCheckBox, Me.WordFilesCheckBox, Me.CheckBox5, Me.ComboBox1, Me.SubfoldersRadio, Me.ThisFolderRadio, Me.CheckBox4, Me.ScanButton, Me.CancelScanButton})
+        Me.FolderPathLabel.SetBounds(10, 10, 380, 20)
         Me.EnableCheckBox.SetBounds(10, 40, 300, 22)
         Me.EnableCheckBox.Text = "All files"
         Me.WordFilesCheckBox.SetBounds(10, 66, 300, 22)
@@ -165,35 +165,35 @@ Partial Class OptionsForm
         Me.CheckBox5.SetBounds(10, 92, 130, 22)
         Me.CheckBox5.Text = "Only the type:"
         Me.ComboBox1.SetBounds(150, 92, 120, 22)
-        Me.RadioOption.SetBounds(10, 130, 300, 22)
-        Me.RadioOption.Text = "With subfolders"
-        Me.RadioOption.Checked = True
-        Me.RadioButton1.SetBounds(10, 156, 300, 22)
-        Me.RadioButton1.Text = "This folder only"
+        Me.SubfoldersRadio.SetBounds(10, 130, 300, 22)
+        Me.SubfoldersRadio.Text = "With subfolders"
+        Me.SubfoldersRadio.Checked = True
+        Me.ThisFolderRadio.SetBounds(10, 156, 300, 22)
+        Me.ThisFolderRadio.Text = "This folder only"
         Me.CheckBox4.SetBounds(10, 192, 300, 22)
         Me.CheckBox4.Text = "Next time, scan without asking"
-        Me.ApplyButton.SetBounds(196, 256, 90, 30)
-        Me.ApplyButton.Text = "Scan"
-        Me.CancelButton.SetBounds(296, 256, 90, 30)
-        Me.CancelButton.Text = "Cancel"
+        Me.ScanButton.SetBounds(196, 256, 90, 30)
+        Me.ScanButton.Text = "Scan"
+        Me.CancelScanButton.SetBounds(296, 256, 90, 30)
+        Me.CancelScanButton.Text = "Cancel"
         '
         'OptionsForm
         '
         Me.ClientSize = New System.Drawing.Size(760, 530)
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "Spreadsheet converter"
-        Me.Controls.AddRange(New Control() {Me.Panel3, Me.Panel18, Me.MinimizeButton, Me.ReleaseButton, Me.RefreshButton, Me.ExportButton, Me.ImportButton, Me.ClearFileListButton, Me.ResetButton, Me.BrowseButton, Me.lvExcelFiles, Me.PathLabel, Me.CheckBox3, Me.TextBox1, Me.Label3, Me.cboOutputFormat, Me.Button4, Me.Panel9})
-        AddHandler Me.RefreshButton.Click, AddressOf AddFilesClick
-        AddHandler Me.ExportButton.Click, AddressOf BrowseFolderClick
-        AddHandler Me.ImportButton.Click, AddressOf RemoveSelectedItems
+        Me.Controls.AddRange(New Control() {Me.Panel3, Me.Panel18, Me.MinimizeButton, Me.ReleaseButton, Me.AddFilesButton, Me.AddFolderButton, Me.RemoveButton, Me.ClearFileListButton, Me.SheetsButton, Me.BrowseButton, Me.lvExcelFiles, Me.FileCountLabel, Me.CheckBox3, Me.TextBox1, Me.Label3, Me.cboOutputFormat, Me.Button4, Me.Panel9})
+        AddHandler Me.AddFilesButton.Click, AddressOf AddFilesClick
+        AddHandler Me.AddFolderButton.Click, AddressOf BrowseFolderClick
+        AddHandler Me.RemoveButton.Click, AddressOf RemoveSelectedItems
         AddHandler Me.ClearFileListButton.Click, AddressOf ClearListClick
         AddHandler Me.lvExcelFiles.KeyDown, AddressOf OnListKeyDown
-        AddHandler Me.ApplyButton.Click, AddressOf ScanFolderClick
-        AddHandler Me.CancelButton.Click, AddressOf HidePanel
+        AddHandler Me.ScanButton.Click, AddressOf ScanFolderClick
+        AddHandler Me.CancelScanButton.Click, AddressOf HidePanel
         AddHandler Me.Worker1.DoWork, AddressOf ScanFilesWork
         AddHandler Me.Button4.Click, AddressOf StartProcessing
         AddHandler Me.Worker2.DoWork, AddressOf ConvertWork
-        AddHandler Me.ResetButton.Click, Sub() Call New ExportDialog().ShowDialog(Me)
+        AddHandler Me.SheetsButton.Click, Sub() Call New ExportDialog().ShowDialog(Me)
         AddHandler Me.MinimizeButton.Click, AddressOf MinimizeForm
         AddHandler Me.ReleaseButton.Click, AddressOf ReleaseApplicationClick
     End Sub

@@ -130,8 +130,6 @@ Partial Public Class OptionsForm
     Friend WithEvents _filesPanel1 As System.Windows.Forms.Panel
     Friend WithEvents _tableLayoutPanel3 As System.Windows.Forms.TableLayoutPanel
     Friend WithEvents _settingsButton As System.Windows.Forms.Button
-    Friend WithEvents _addFilesButton As System.Windows.Forms.Button
-    Friend WithEvents _addFolderButton As System.Windows.Forms.Button
     Friend WithEvents _removeSelectedButton As System.Windows.Forms.Button
     Friend WithEvents _panel31 As System.Windows.Forms.Panel
     Friend WithEvents _filesLabel As System.Windows.Forms.Label

@@ -68,7 +68,7 @@ Partial Public Class OptionsForm
             _fileList = Nothing
         End If
 
-        PathLabel.Text = Resources.StringTable.GetString72() & lvExcelFiles.Items.Count
+        FileCountLabel.Text = Resources.StringTable.GetString72() & lvExcelFiles.Items.Count
         Panel3.Visible = False
         Me.lvExcelFiles.EndUpdate()
     End Sub
@@ -200,10 +200,10 @@ Partial Public Class OptionsForm
         FolderDialog.SelectedPath = Resources.StringTable.GetString35()
         FolderDialog.ShowDialog()
 
-        TitleLabel.Text = FolderDialog.SelectedPath
+        FolderPathLabel.Text = FolderDialog.SelectedPath
 
         'Check if user clicked
-        If TitleLabel.Text = Resources.StringTable.GetString35() Then
+        If FolderPathLabel.Text = Resources.StringTable.GetString35() Then
             MsgBox(Resources.StringTable.GetString92(), MsgBoxStyle.OkOnly, Nothing)
         Else
             If Not CheckBox4.Checked Then
@@ -236,7 +236,7 @@ Partial Public Class OptionsForm
         ' Both exits below call EndUpdate, at 302 and at 309, to balance this call.
         lvExcelFiles.BeginUpdate()
 
-        If Directory.Exists(TitleLabel.Text) = True Then
+        If Directory.Exists(FolderPathLabel.Text) = True Then
 
             Dim numoffiles As Integer
 
@@ -258,13 +258,13 @@ Partial Public Class OptionsForm
             ' This is a breadth-first walk, where index_end always equals subfolders.Count. For
             ' example, a base folder with 2 subfolders leaves index = 1 and index_end = 3 after
             ' the first pass. The loop ends once every listed folder has been visited.
-            If RadioOption.Checked = True Then
+            If SubfoldersRadio.Checked = True Then
                 Dim subfolders As New List(Of String)
                 Dim index As Integer = 0
                 Dim index_end As Integer = 0
 
                 ' Adds base directory to the list
-                subfolders.Add(TitleLabel.Text)
+                subfolders.Add(FolderPathLabel.Text)
                 ' initial directory sits at 1 item
                 index_end = 1
                 index = 0
@@ -318,7 +318,7 @@ Partial Public Class OptionsForm
 
                 Loop While index < index_end
             Else
-                _fileList = GetAllFiles.CustomDirectory.GetFiles(TitleLabel.Text, strExtentionFileType.Replace(Resources.StringTable.GetString94(), Resources.StringTable.GetString95()), CType(numoffiles, GetAllFiles.CustomDirectory.DirectoryOption))
+                _fileList = GetAllFiles.CustomDirectory.GetFiles(FolderPathLabel.Text, strExtentionFileType.Replace(Resources.StringTable.GetString94(), Resources.StringTable.GetString95()), CType(numoffiles, GetAllFiles.CustomDirectory.DirectoryOption))
 
                 If _fileList.Length > 0 Then
                     Worker1.RunWorkerAsync()
@@ -335,7 +335,7 @@ Partial Public Class OptionsForm
             Exit Sub
         End If
 
-        PathLabel.Text = Resources.StringTable.GetString72() & lvExcelFiles.Items.Count
+        FileCountLabel.Text = Resources.StringTable.GetString72() & lvExcelFiles.Items.Count
         Panel3.Visible = False
         lvExcelFiles.EndUpdate()
         Label2.Text = Resources.StringTable.GetString35()
@@ -375,7 +375,7 @@ Partial Public Class OptionsForm
             MsgBox(Resources.StringTable.GetString99(), MsgBoxStyle.OkOnly, Nothing)
         End If
 
-        PathLabel.Text = Resources.StringTable.GetString72() & lvExcelFiles.Items.Count
+        FileCountLabel.Text = Resources.StringTable.GetString72() & lvExcelFiles.Items.Count
     End Sub
 
     Private Sub RemoveSelectedItems(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -399,7 +399,7 @@ Partial Public Class OptionsForm
         If lvExcelFiles.Items.Count = 0 Then
             BrowseButton.Enabled = False
         End If
-        PathLabel.Text = Resources.StringTable.GetString72() & lvExcelFiles.Items.Count
+        FileCountLabel.Text = Resources.StringTable.GetString72() & lvExcelFiles.Items.Count
     End Sub
 
     Private Sub OnListKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
@@ -413,7 +413,7 @@ Partial Public Class OptionsForm
             Next
         End If
 
-        PathLabel.Text = Resources.StringTable.GetString72() & lvExcelFiles.Items.Count
+        FileCountLabel.Text = Resources.StringTable.GetString72() & lvExcelFiles.Items.Count
     End Sub
 
 #End Region

@@ -26,7 +26,7 @@ Public Class FileListTests
                 form.ClearFileListButton.PerformClick()
             End Using
             Assert.Empty(Names(form))
-            Assert.EndsWith("0", form.PathLabel.Text)
+            Assert.EndsWith("0", form.FileCountLabel.Text)
             Assert.False(form.BrowseButton.Enabled)
         End Using
     End Sub
@@ -35,24 +35,24 @@ Public Class FileListTests
     Public Sub RemovingTakesOnlyTheSelectedFiles()
         Using form As OptionsForm = ListedForm("a.xls", "b.xls", "c.xls")
             Using New ModalAnswer(DialogResult.Yes)
-                form.ImportButton.PerformClick()
+                form.RemoveButton.PerformClick()
                 Assert.Equal({"a.xls", "b.xls", "c.xls"}, Names(form))
 
                 form.lvExcelFiles.Items(0).Selected = True
                 form.lvExcelFiles.Items(2).Selected = True
-                form.ImportButton.PerformClick()
+                form.RemoveButton.PerformClick()
             End Using
             Assert.Equal({"b.xls"}, Names(form))
-            Assert.EndsWith("1", form.PathLabel.Text)
+            Assert.EndsWith("1", form.FileCountLabel.Text)
         End Using
     End Sub
 
     <Fact>
     Public Sub ScanningAFolderThatIsGoneSaysSoAndListsNothing()
         Using form As OptionsForm = ListedForm("a.xls"), answer As New ModalAnswer(DialogResult.OK)
-            form.TitleLabel.Text = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
+            form.FolderPathLabel.Text = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
             form.Panel18.Visible = True
-            form.ApplyButton.PerformClick()
+            form.ScanButton.PerformClick()
             Assert.Single(answer.Answered)
             Assert.Equal({"a.xls"}, Names(form))
             Assert.False(form.Panel18.Visible)

@@ -16,7 +16,7 @@ Public Class SheetOptionsTests
     Public Sub TheSettingsButtonOpensTheSheetOptionsOverTheWindow()
         Using form As New OptionsForm(), answer As New ModalAnswer(DialogResult.Cancel)
             form.Show()
-            form.ResetButton.PerformClick()
+            form.SheetsButton.PerformClick()
             Dim dialog As Form = Assert.Single(answer.Answered)
             Assert.IsType(Of ExportDialog)(dialog)
             Assert.Same(form, dialog.Owner)

@@ -52,7 +52,7 @@ Partial Class OptionsForm
     Friend WithEvents lvExcelFiles As ListView
 
     ''' <summary>
-    ''' The plainest working view: the controls that the code uses and those that carry its handlers.
+    ''' Creates the controls that the code uses, lays them out and registers their handlers.
     ''' </summary>
     Private Sub InitializeComponent()
         Me.FileDialog = New System.Windows.Forms.OpenFileDialog()

@@ -12,10 +12,6 @@ Partial Public Class OptionsForm
     ''' </summary>
     Private _searchText As String
     Private _fileName, _currentLine, _currentFile As String
-    ''' <summary>
-    ''' Declared without bounds, so the grid is Nothing until a ReDim or an assignment gives it a
-    ''' size; GetUpperBound(0) and GetUpperBound(1) then give the last row and column index.
-    ''' </summary>
     Private _outputFolder As String
     Private _currentMatch As System.Text.RegularExpressions.Match
     ''' <summary>

@@ -8,6 +8,10 @@ Partial Public Class OptionsForm
 
 #Region "VARIABLES"
     Dim _hadError As Boolean = False
+    ''' <summary>
+    ''' Declared without bounds, so the grid is Nothing until a ReDim or an assignment gives it a
+    ''' size; GetUpperBound(0) and GetUpperBound(1) then give the last row and column index.
+    ''' </summary>
     Dim _grid(,) As String = New String(0, 0) {}
 
     Public DragOffset As New Point()
@@ -111,7 +115,7 @@ Partial Public Class OptionsForm
                 If lvExcelFiles.Items.Count >= 5 Then
                     MsgBox(Resources.StringTable.GetString75(), MsgBoxStyle.OkOnly, Nothing)
                     ' This ends only the current batch, without setting the flag. A folder scan
-                    ' moves to the next folder, where the check at 100 sets it. For example, with
+                    ' moves to the next folder, where the check above the loop sets it. For example, with
                     ' 3 items listed, choosing 4 files adds 2, then stops.
                     Exit For
                 End If
@@ -163,7 +167,7 @@ Partial Public Class OptionsForm
                 ' StartProcessing reads SubItems(1) as the source path and writes status into
                 ' SubItems(2). So itemPath must be added first, ahead of the three filler values.
                 ' Each call targets the item at Count - 1, so these lines must directly follow the
-                ' add at 154.
+                ' add above.
                 CallByName(CallByName(CallByName(target, Resources.StringTable.GetString86(), CallType.Get, CallByName(CallByName(target, Resources.StringTable.GetString83(), CallType.Get), Resources.StringTable.GetString87(), CallType.Get) - 1), Resources.StringTable.GetString88(), CallType.Get), Resources.StringTable.GetString89(), CallType.Method, itemPath)
                 CallByName(CallByName(CallByName(target, Resources.StringTable.GetString86(), CallType.Get, CallByName(CallByName(target, Resources.StringTable.GetString83(), CallType.Get), Resources.StringTable.GetString87(), CallType.Get) - 1), Resources.StringTable.GetString88(), CallType.Get), Resources.StringTable.GetString89(), CallType.Method, Resources.StringTable.GetString35())
                 CallByName(CallByName(CallByName(target, Resources.StringTable.GetString86(), CallType.Get, CallByName(CallByName(target, Resources.StringTable.GetString83(), CallType.Get), Resources.StringTable.GetString87(), CallType.Get) - 1), Resources.StringTable.GetString88(), CallType.Get), Resources.StringTable.GetString89(), CallType.Method, Resources.StringTable.GetString35())
@@ -196,7 +200,7 @@ Partial Public Class OptionsForm
 
         'Component that allows User to Open Folders
         FolderDialog.Description = Resources.StringTable.GetString91()
-        ' Resetting this to the value tested at 193 is what lets a cancelled dialog be detected.
+        ' Resetting this to the value tested below is what lets a cancelled dialog be detected.
         FolderDialog.SelectedPath = Resources.StringTable.GetString35()
         FolderDialog.ShowDialog()
 
@@ -233,7 +237,7 @@ Partial Public Class OptionsForm
 
         StopRequested = False
 
-        ' Both exits below call EndUpdate, at 302 and at 309, to balance this call.
+        ' Both exits below call EndUpdate to balance this call.
         lvExcelFiles.BeginUpdate()
 
         If Directory.Exists(FolderPathLabel.Text) = True Then
@@ -528,7 +532,7 @@ Partial Public Class OptionsForm
             End If
         End If
 
-        ' This starts at 1 because Label2 shows the 1-based position before the increment at 520.
+        ' This starts at 1 because Label2 shows the 1-based position before the increment below.
         _fileNumber = 1
         _attemptCount = 0
 

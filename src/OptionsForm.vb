@@ -242,8 +242,6 @@ Partial Public Class OptionsForm
 
         If Directory.Exists(FolderPathLabel.Text) = True Then
 
-            Dim numoffiles As Integer
-
             ' With EnableCheckBox checked, the pattern stays GetString93. Otherwise the radio
             ' buttons pick it. If neither radio is checked, it stays GetString35.
             Dim strExtentionFileType As String = Resources.StringTable.GetString93()
@@ -256,8 +254,6 @@ Partial Public Class OptionsForm
                     strExtentionFileType = Resources.StringTable.GetString94() + ComboBox1.Text
                 End If
             End If
-
-            numoffiles = 0
 
             ' This is a breadth-first walk, where index_end always equals subfolders.Count. For
             ' example, a base folder with 2 subfolders leaves index = 1 and index_end = 3 after
@@ -278,9 +274,9 @@ Partial Public Class OptionsForm
                     Application.DoEvents()
 
                     Try
-                        ' numoffiles stays 0, so every call passes option value 0. Subfolders are
+                        ' The option searches this one folder alone. Subfolders are
                         ' covered by the surrounding loop, not by that option.
-                        _fileList = GetAllFiles.CustomDirectory.GetFiles(dir, strExtentionFileType.Replace(Resources.StringTable.GetString94(), Resources.StringTable.GetString95()), CType(numoffiles, GetAllFiles.CustomDirectory.DirectoryOption))
+                        _fileList = GetAllFiles.CustomDirectory.GetFiles(dir, strExtentionFileType.Replace(Resources.StringTable.GetString94(), Resources.StringTable.GetString95()), GetAllFiles.CustomDirectory.DirectoryOption.TopDirectoryOnly)
                         If _fileList.Length > 0 Then
                             ' Worker1 runs ProcessSelectedFiles on a background thread, and its
                             ' list changes come back through Me.Invoke. This loop keeps pumping
@@ -322,7 +318,7 @@ Partial Public Class OptionsForm
 
                 Loop While index < index_end
             Else
-                _fileList = GetAllFiles.CustomDirectory.GetFiles(FolderPathLabel.Text, strExtentionFileType.Replace(Resources.StringTable.GetString94(), Resources.StringTable.GetString95()), CType(numoffiles, GetAllFiles.CustomDirectory.DirectoryOption))
+                _fileList = GetAllFiles.CustomDirectory.GetFiles(FolderPathLabel.Text, strExtentionFileType.Replace(Resources.StringTable.GetString94(), Resources.StringTable.GetString95()), GetAllFiles.CustomDirectory.DirectoryOption.TopDirectoryOnly)
 
                 If _fileList.Length > 0 Then
                     Worker1.RunWorkerAsync()

@@ -115,7 +115,7 @@ Partial Public Class OptionsForm
                 If lvExcelFiles.Items.Count >= 5 Then
                     MsgBox(Resources.StringTable.GetString75(), MsgBoxStyle.OkOnly, Nothing)
                     ' This ends only the current batch, without setting the flag. A folder scan
-                    ' moves to the next folder, where the check above the loop sets it. For example, with
+                    ' moves to the next folder, where the check above sets it. For example, with
                     ' 3 items listed, choosing 4 files adds 2, then stops.
                     Exit For
                 End If
@@ -242,8 +242,8 @@ Partial Public Class OptionsForm
 
         If Directory.Exists(FolderPathLabel.Text) = True Then
 
-            ' With EnableCheckBox checked, the pattern stays GetString93. Otherwise the radio
-            ' buttons pick it. If neither radio is checked, it stays GetString35.
+            ' With EnableCheckBox checked, the pattern stays GetString93. Otherwise the check
+            ' boxes below pick it. If neither is checked, it stays GetString35.
             Dim strExtentionFileType As String = Resources.StringTable.GetString93()
             If EnableCheckBox.Checked = False Then
                 strExtentionFileType = Resources.StringTable.GetString35()
